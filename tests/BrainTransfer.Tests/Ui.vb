@@ -1,0 +1,86 @@
+Imports System.Threading
+
+''' <summary>
+''' Test helpers. Each test body runs on a new thread, so it gets the program's default forms
+''' (which are kept per thread) fresh, with a data folder of its own.
+''' </summary>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+Module Ui
+    Function Forms() As BrainTransfer.My.MyProject.MyForms
+        Return BrainTransfer.My.MyProject.Forms
+    End Function
+
+    ''' <summary>
+    ''' Points ApplicationData at a new folder and lays out BrainTransfer/stat.txt there as the
+    ''' program's start does: 140 empty cells and the row index -1. Returns the BrainTransfer folder.
+    ''' </summary>
+    Function NewDataFolder() As String
+        Dim root As String = Path.Combine(Path.GetTempPath(), "bt-tests", Guid.NewGuid().ToString("N"))
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", root)
+        Dim dir As String = Path.Combine(root, "BrainTransfer")
+        Directory.CreateDirectory(dir)
+        Dim stat(140) As String
+        stat(140) = "-1"
+        File.WriteAllLines(Path.Combine(dir, "stat.txt"), stat, Text.Encoding.UTF8)
+        Return dir
+    End Function
+
+    ''' <summary>
+    ''' Writes a .btb file: theme, author, time limit, an empty line, then «Вопрос n» and
+    ''' «ответ n» for each question.
+    ''' </summary>
+    Function WriteBtb(dir As String, count As Integer, Optional timeLimit As Integer = 0) As String
+        Dim lines As New List(Of String) From {"История", "Автор", timeLimit.ToString(), ""}
+        For n As Integer = 1 To count
+            lines.Add("Вопрос " & n)
+            lines.Add("ответ " & n)
+        Next
+        Dim file As String = Path.Combine(dir, "test.btb")
+        IO.File.WriteAllLines(file, lines, Text.Encoding.UTF8)
+        Return file
+    End Function
+
+    ''' <summary>
+    ''' Starts the program's main window as the start does (its Load hides the journal), then
+    ''' hands the test file to Testing the way SelectTest does and shows the test window.
+    ''' </summary>
+    Sub StartTest(file As String, count As Integer, Optional user As String = "Иван")
+        Forms.StartBT.Show()
+        Forms.SelectTest.SelTest = file
+        Forms.SelectTest.UserBT = user
+        Forms.SelectTest.CountQA = count
+        Forms.Testing.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Types answers into the boxes of the stage on screen, box 1 first.
+    ''' </summary>
+    Sub Answer(ParamArray answers() As String)
+        Dim boxes() As TextBox = {Forms.Testing.txtA1, Forms.Testing.txtA2, Forms.Testing.txtA3, Forms.Testing.txtA4, Forms.Testing.txtA5, Forms.Testing.txtA6, Forms.Testing.txtA7, Forms.Testing.txtA8}
+        For i As Integer = 0 To answers.Length - 1
+            boxes(i).Text = answers(i)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs a test body on a new STA thread and closes the forms it left open.
+    ''' </summary>
+    Sub Run(body As Action)
+        Dim err As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    body()
+                                Catch ex As Exception
+                                    err = ex
+                                Finally
+                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                        f.Dispose()
+                                    Next
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        t.Join()
+        If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+End Module
