@@ -1238,7 +1238,7 @@ Public Class Testing
     ''' <summary>
     ''' TotalK is the share of wrong answers, from 0 to 1, and it sets the grade band.
     ''' </summary>
-    Public TotalK As Single
+    Public TotalK As Double
     Public TimeElap As DateTime
     Public Itogo As String
     Public CountStat As Integer

@@ -63,7 +63,15 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Runs a test body on a new STA thread and closes the forms it left open.
+    ''' The right answers to count questions from first on, as WriteBtb writes them.
+    ''' </summary>
+    Function RightAnswers(first As Integer, count As Integer) As String()
+        Return Enumerable.Range(first, count).Select(Function(n) "ответ " & n).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Runs a test body on a new STA thread and closes the forms it left open. A failure inside a
+    ''' WhenShown action is thrown here.
     ''' </summary>
     Sub Run(body As Action)
         Dim err As Exception = Nothing
@@ -81,6 +89,58 @@ Module Ui
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         t.Join()
+        If err Is Nothing Then err = shownError
+        shownError = Nothing
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
+    Private shownError As Exception
+
+    ''' <summary>
+    ''' Runs act on the form that find returns, once it is visible: a timer that the modal loop of
+    ''' ShowDialog, MsgBox or a file dialog pumps, so a test gets past them. A failing act closes
+    ''' the form, and Run throws its exception.
+    ''' </summary>
+    Sub WhenShown(find As Func(Of Form), act As Action(Of Form))
+        Dim timer As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f As Form = find()
+                                   If f Is Nothing OrElse Not f.Visible Then Return
+                                   timer.Stop()
+                                   Try
+                                       act(f)
+                                   Catch ex As Exception
+                                       shownError = ex
+                                       f.Close()
+                                   End Try
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Function OpenForm(typeName As String) As Form
+        Return Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType().Name = typeName)
+    End Function
+
+    ''' <summary>
+    ''' Picks file in the file dialog once it shows, as a user types its name and presses Open.
+    ''' </summary>
+    Sub PickFile(dialog As FileDialog, file As String)
+        Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+        Dim button As Button = field("openSaveButton")
+        WhenShown(Function() button.FindForm(), Sub(f)
+                                                    CType(field("fileNameComboBox"), ComboBox).Text = file
+                                                    button.PerformClick()
+                                                End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Pumps messages, so the program's timers tick, until done is true or ten seconds pass.
+    ''' </summary>
+    Sub PumpUntil(done As Func(Of Boolean))
+        Dim until As DateTime = Now.AddSeconds(10)
+        While Not done() And Now < until
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
     End Sub
 End Module
