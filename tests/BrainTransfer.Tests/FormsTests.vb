@@ -186,6 +186,6 @@ Public Class DialogTests
                 Assert.Contains(Forms.JournalBT, Application.OpenForms.Cast(Of Form))
                 Forms.StartBT.mnuExit.PerformClick()
                 Assert.Empty(Application.OpenForms)
-            End Sub)
+            End Sub, ownThread:=True)
     End Sub
 End Class

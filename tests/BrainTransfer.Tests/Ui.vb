@@ -1,8 +1,8 @@
 Imports System.Threading
 
 ''' <summary>
-''' Test helpers. Each test body runs on a new thread, so it gets the program's default forms
-''' (which are kept per thread) fresh, with a data folder of its own.
+''' Test helpers: each test body runs on one UI thread, with the program's default forms fresh and a
+''' data folder of its own.
 ''' </summary>
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 Module Ui
@@ -70,29 +70,64 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Runs a test body on a new STA thread and closes the forms it left open. A failure inside a
-    ''' WhenShown action is thrown here.
+    ''' Runs a test body on the one STA thread that all tests share (Mono's WinForms hands async
+    ''' results to the thread of the first form), then disposes the program's default forms, so the
+    ''' next test gets them fresh. A test that ends the thread's message loops (Application.Exit) takes
+    ''' a thread of its own. A failure inside a WhenShown action is thrown here.
     ''' </summary>
-    Sub Run(body As Action)
+    Sub Run(body As Action, Optional ownThread As Boolean = False)
         Dim err As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    body()
-                                Catch ex As Exception
-                                    err = ex
-                                Finally
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        f.Dispose()
-                                    Next
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        t.Join()
+        Dim test As Action = Sub()
+                                 Try
+                                     Application.DoEvents()
+                                     body()
+                                 Catch ex As Exception
+                                     err = ex
+                                 Finally
+                                     For Each p In GetType(BrainTransfer.My.MyProject.MyForms).GetProperties().Where(Function(f) GetType(Form).IsAssignableFrom(f.PropertyType))
+                                         p.SetValue(Forms, Nothing)
+                                     Next
+                                     For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                         f.Dispose()
+                                     Next
+                                 End Try
+                             End Sub
+        If ownThread Then
+            Dim t As New Thread(Sub() test())
+            t.SetApartmentState(ApartmentState.STA)
+            t.Start()
+            t.Join()
+        Else
+            Using done As New ManualResetEventSlim()
+                work.Add(Sub()
+                             test()
+                             done.Set()
+                         End Sub)
+                done.Wait()
+            End Using
+        End If
         If err Is Nothing Then err = shownError
         shownError = Nothing
         If err IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(err).Throw()
     End Sub
+
+    Private ReadOnly work As Concurrent.BlockingCollection(Of Action) = StartUiThread()
+
+    Function StartUiThread() As Concurrent.BlockingCollection(Of Action)
+        Dim queue As New Concurrent.BlockingCollection(Of Action)
+        Dim ready As New ManualResetEventSlim()
+        Dim t As New Thread(Sub()
+                                SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+                                ready.Set()
+                                For Each a As Action In queue.GetConsumingEnumerable()
+                                    a()
+                                Next
+                            End Sub) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.Wait()
+        Return queue
+    End Function
 
     Private shownError As Exception
 
