@@ -44,24 +44,14 @@ Public Class UpdateTests
         Return server
     End Function
 
-    <Fact>
-    Sub NewerVersionIsShownAndDownloaded()
+    ''' <summary>
+    ''' Runs test with the stand-in serving version, and stops the stand-in after it.
+    ''' </summary>
+    Shared Sub WithServer(version As String, test As Action(Of Byte()))
         Dim installer() As Byte = Nothing
-        Using server As Process = Serve("1.0.1", installer)
+        Using server As Process = Serve(version, installer)
             Try
-                Run(Sub()
-                        Dim dir As String = NewDataFolder()
-                        Dim c As CheckUpdate = Forms.CheckUpdate
-                        c.Show()
-                        Assert.Equal({"1.0.1", "20.01.2027 г.", "Установить обновление 1.0.1"}, {c.lblCurVersion.Text, c.lblDate.Text, c.cmdDownload.Text})
-                        Assert.Contains("Исправлена проверка ответов", c.txtInfoUpdate.Text)
-                        Assert.True(c.cmdDownload.Visible)
-
-                        c.cmdDownload.PerformClick()
-                        PumpUntil(Function() Not c.Visible)
-                        Assert.Equal(installer, IO.File.ReadAllBytes(Path.Combine(dir, "BrainTransfer-upd.exe")))
-                        Assert.Equal("Вы отменили установку, либо произошла ошибка.", c.txtInfoUpdate.Text)
-                    End Sub)
+                Run(Sub() test(installer))
             Finally
                 If Not server.HasExited Then server.Kill()
             End Try
@@ -69,20 +59,31 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
+    Sub NewerVersionIsShownAndDownloaded()
+        WithServer("1.0.1", Sub(installer)
+                                Dim dir As String = NewDataFolder()
+                                Dim c As CheckUpdate = Forms.CheckUpdate
+                                c.Show()
+                                Assert.Equal({"1.0.1", "20.01.2027 г.", "Установить обновление 1.0.1"}, {c.lblCurVersion.Text, c.lblDate.Text, c.cmdDownload.Text})
+                                Assert.Contains("Исправлена проверка ответов", c.txtInfoUpdate.Text)
+                                Assert.True(c.cmdDownload.Visible)
+
+                                c.cmdDownload.PerformClick()
+                                PumpUntil(Function() Not c.Visible)
+                                Assert.Equal(installer, IO.File.ReadAllBytes(Path.Combine(dir, "BrainTransfer-upd.exe")))
+                                Assert.Equal("Вы отменили установку, либо произошла ошибка.", c.txtInfoUpdate.Text)
+                            End Sub)
+    End Sub
+
+    <Fact>
     Sub SameVersionOffersNoUpdate()
-        Using server As Process = Serve("1.0.0", Nothing)
-            Try
-                Run(Sub()
-                        NewDataFolder()
-                        Dim c As CheckUpdate = Forms.CheckUpdate
-                        c.Show()
-                        Assert.Equal("В настоящий момент обновления нет.", c.lblInfoUpdate.Text.Trim())
-                        Assert.False(c.cmdDownload.Visible)
-                    End Sub)
-            Finally
-                If Not server.HasExited Then server.Kill()
-            End Try
-        End Using
+        WithServer("1.0.0", Sub(installer)
+                                NewDataFolder()
+                                Dim c As CheckUpdate = Forms.CheckUpdate
+                                c.Show()
+                                Assert.Equal("В настоящий момент обновления нет.", c.lblInfoUpdate.Text.Trim())
+                                Assert.False(c.cmdDownload.Visible)
+                            End Sub)
     End Sub
 
     <Fact>
