@@ -11,18 +11,14 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Points ApplicationData at a new folder and lays out BrainTransfer/stat.txt there as the
-    ''' program's start does: 140 empty cells and the row index -1. Returns the BrainTransfer folder.
+    ''' Points ApplicationData at a new folder and lays out BrainTransfer/ there with the program's
+    ''' own start-up code (an empty journal). Returns the BrainTransfer folder.
     ''' </summary>
     Function NewDataFolder() As String
         Dim root As String = Path.Combine(Path.GetTempPath(), "bt-tests", Guid.NewGuid().ToString("N"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", root)
-        Dim dir As String = Path.Combine(root, "BrainTransfer")
-        Directory.CreateDirectory(dir)
-        Dim stat(140) As String
-        stat(140) = "-1"
-        File.WriteAllLines(Path.Combine(dir, "stat.txt"), stat, Text.Encoding.UTF8)
-        Return dir
+        BrainTransfer.My.MyApplication.CreateDataFolder()
+        Return Path.Combine(root, "BrainTransfer")
     End Function
 
     ''' <summary>
@@ -44,10 +40,10 @@ Module Ui
     ''' Starts the program's main window as the start does (its Load hides the journal), then
     ''' hands the test file to Testing the way SelectTest does and shows the test window.
     ''' </summary>
-    Sub StartTest(file As String, count As Integer, Optional user As String = "Иван")
+    Sub StartTest(file As String, count As Integer)
         Forms.StartBT.Show()
         Forms.SelectTest.SelTest = file
-        Forms.SelectTest.UserBT = user
+        Forms.SelectTest.UserBT = "Иван"
         Forms.SelectTest.CountQA = count
         Forms.Testing.Show()
     End Sub
