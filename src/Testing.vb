@@ -29,6 +29,16 @@ Public Class Testing
         CountQBT = SelectTest.CountQA
 
         Errors = 0
+        ' The same form serves every test of a run, and the Step handlers leave the next stage's
+        ' numbers in the captions, so each test starts again from question 1.
+        gbQ1.Text = "Вопрос №1"
+        gbQ2.Text = "Вопрос №2"
+        gbQ3.Text = "Вопрос №3"
+        gbQ4.Text = "Вопрос №4"
+        gbQ5.Text = "Вопрос №5"
+        gbQ6.Text = "Вопрос №6"
+        gbQ7.Text = "Вопрос №7"
+        gbQ8.Text = "Вопрос №8"
 
         ' The stage total is CountQBT divided by 8, rounded up. For example, 20 questions give
         ' "Этап 1 из 3". A count of 0 or above 112 matches no branch, and the caption keeps its

@@ -59,6 +59,40 @@ Public Class TestRunTests
     End Sub
 
     <Fact>
+    Sub SecondTestOfARunStartsAtQuestionOne()
+        Run(Sub()
+                Dim dir As String = NewDataFolder()
+                Dim s As SelectTest = Forms.SelectTest
+                Dim t As Testing = Forms.Testing
+                Forms.StartBT.Show()
+                s.Show()
+                PickFile(s.OpenFileDialog1, WriteBtb(dir, 2))
+                s.btnSelectTest.PerformClick()
+                WhenShown(Function() OpenForm("Testing"), Sub(f)
+                                                             Answer(RightAnswers(1, 2))
+                                                             t.btnForward.PerformClick()
+                                                         End Sub)
+                s.OK_Button.PerformClick()
+                Assert.Equal("Правильных ответов 2 из 2", Forms.StartBT.lblPoints.Text)
+
+                s.Show()
+                PickFile(s.OpenFileDialog1, WriteBtb(dir, 10))
+                s.btnSelectTest.PerformClick()
+                WhenShown(Function() OpenForm("Testing"), Sub(f)
+                                                             Assert.Equal({"Вопрос №1", "Вопрос №2", "Вопрос №3", "Вопрос №4", "Вопрос №5", "Вопрос №6", "Вопрос №7", "Вопрос №8"},
+                                                                          {t.gbQ1.Text, t.gbQ2.Text, t.gbQ3.Text, t.gbQ4.Text, t.gbQ5.Text, t.gbQ6.Text, t.gbQ7.Text, t.gbQ8.Text})
+                                                             Answer(RightAnswers(1, 2))
+                                                             t.btnBack.PerformClick()
+                                                             WhenShown(Function() OpenForm("MessageBoxForm"), Sub(m) m.AcceptButton.PerformClick())
+                                                             t.btnForward.PerformClick()
+                                                             Assert.Equal({"Этап 2 из 2", "", ""}, {t.gbSteps.Text, t.txtA1.Text, t.txtA2.Text})
+                                                             f.Close()
+                                                         End Sub)
+                s.OK_Button.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
     Sub TimeLimitGradesStagesLeftAndCloses()
         Run(Sub()
                 StartTest(WriteBtb(NewDataFolder(), 10, 2), 10)
