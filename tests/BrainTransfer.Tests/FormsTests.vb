@@ -68,16 +68,10 @@ Public Class EditorTests
                 e.toolOpenTest.PerformClick()
                 Assert.Equal({"География", "Автор", "60", "3", "Вопрос 3", "ответ 3"}, {e.txtTheme.Text, e.txtAuthor.Text, e.numTimeLimit.Value.ToString(), e.lvEditor.Items.Count.ToString(), e.lvEditor.Items(2).Text, e.lvEditor.Items(2).SubItems(1).Text})
 
-                Dim s As SelectTest = Forms.SelectTest
-                s.Show()
-                PickFile(s.OpenFileDialog1, file)
-                s.btnSelectTest.PerformClick()
-                s.txtWhoIs.Text = "Иван"
-                WhenShown(Function() OpenForm("Testing"), Sub(f)
-                                                             Answer(RightAnswers(1, 3))
-                                                             Forms.Testing.btnForward.PerformClick()
-                                                         End Sub)
-                s.OK_Button.PerformClick()
+                TakeTestFromSelectTest(file, Sub(f)
+                                                 Answer(RightAnswers(1, 3))
+                                                 Forms.Testing.btnForward.PerformClick()
+                                             End Sub)
                 Assert.Equal("Правильных ответов 3 из 3", Forms.StartBT.lblPoints.Text)
             End Sub)
     End Sub

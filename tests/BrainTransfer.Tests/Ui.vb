@@ -49,6 +49,19 @@ Module Ui
     End Sub
 
     ''' <summary>
+    ''' Takes a test as a user does: picks file in SelectTest, presses OK, and runs inTest on the
+    ''' test window that SelectTest opens modally.
+    ''' </summary>
+    Sub TakeTestFromSelectTest(file As String, inTest As Action(Of Form))
+        Dim s As SelectTest = Forms.SelectTest
+        s.Show()
+        PickFile(s.OpenFileDialog1, file)
+        s.btnSelectTest.PerformClick()
+        WhenShown(Function() OpenForm("Testing"), inTest)
+        s.OK_Button.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' Types answers into the boxes of the stage on screen, box 1 first.
     ''' </summary>
     Sub Answer(ParamArray answers() As String)
