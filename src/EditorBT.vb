@@ -16,7 +16,14 @@ Public Class EditorBT
     ''' 350 characters and the answer at 30.
     ''' </summary>
     Private Sub btnAddItemEditor_Click(sender As Object, e As EventArgs) Handles btnAddItemEditor.Click
-        Dim lvi As New ListViewItem(txtQuestEditor.Text, 0)
+        ' A box that still shows its hint has nothing typed in it, and nothing is added.
+        If txtQuestEditor.Text = "Текст вопроса (до 350 символов)" Or txtAnswerEditor.Text = " Текст ответа (до 30 символов)" Then
+            ssInfoMessage.Text = "Введите текст вопроса и ответа."
+            Return
+        End If
+        ' The lines of the question box are joined with spaces, as the file holds a question on
+        ' one line.
+        Dim lvi As New ListViewItem(String.Join(" ", txtQuestEditor.Lines), 0)
         lvi.SubItems.Add(txtAnswerEditor.Text)
         lvEditor.Items.AddRange(New ListViewItem() {lvi})
         ' удаление ввода и установка текста по умолчанию
@@ -64,9 +71,8 @@ Public Class EditorBT
             textTemp(2) = numTimeLimit.Value
             textTemp(3) = ""
 
-            ' The question box is multiline. A question or answer containing a line break would
-            ' spread over several file lines and shift every later pair on load, so each must stay
-            ' on one line.
+            ' Each question and answer is one line: the Add button joins the lines of the
+            ' multiline question box, and the answer box is single-line.
             textTemp(4) = lvEditor.Items(0).Text
             textTemp(5) = lvEditor.Items(0).SubItems(1).Text
 
@@ -377,7 +383,8 @@ Public Class EditorBT
         ' OpenFileDialog1.FileName doubles as the current file path. It holds the designer's
         ' "OpenFileDialog1" until a file is opened or saved, and "" after a cancelled open. In
         ' either of those cases the user is asked for a name; otherwise the current file is
-        ' overwritten without a dialog.
+        ' overwritten without a dialog. A failed write is shown in the status bar.
+        Try
         If OpenFileDialog1.FileName <> "OpenFileDialog1" AndAlso OpenFileDialog1.FileName <> "" Then
             SaveFileDialog1.FileName = OpenFileDialog1.FileName
             sRecord()
@@ -389,12 +396,15 @@ Public Class EditorBT
             If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 sRecord()
                 Sfile = Sfile + 1
+                ' Copied once the file is saved, so later Save clicks write to this path without
+                ' asking.
+                OpenFileDialog1.FileName = SaveFileDialog1.FileName
             End If
-            ' Copied whatever the dialog returned, so later Save clicks write to this path without
-            ' asking.
-            OpenFileDialog1.FileName = SaveFileDialog1.FileName
         End If
             ssInfoMessage.Text = "Тест сохранен."
+        Catch ex As Exception
+            ssInfoMessage.Text = "Тест не сохранен: " & ex.Message
+        End Try
             tsEditor.Enabled = True
     End Sub
 
@@ -405,21 +415,25 @@ Public Class EditorBT
     End Sub
 
     ''' <summary>
-    ''' Always asks for a name. The suggested-name counter and the copy into
-    ''' OpenFileDialog1.FileName work as in toolSaveTest_Click.
+    ''' Always asks for a name. The suggested-name counter, the copy into
+    ''' OpenFileDialog1.FileName and a failed write work as in toolSaveTest_Click.
     ''' </summary>
     Private Sub toolSaveAs_Click(sender As Object, e As EventArgs) Handles toolSaveAs.Click
         tsEditor.Enabled = False
         SaveFileDialog1.Filter = "Тесты для BrainTransfer (*.btb)|*.btb"
         SaveFileDialog1.FileName = "test " + Sfile.ToString + ".btb"
+        Try
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             sRecord()
             Sfile = Sfile + 1
+            ' Copied once the file is saved, so later Save clicks write to this path without
+            ' asking.
+            OpenFileDialog1.FileName = SaveFileDialog1.FileName
         End If
+        Catch ex As Exception
+            ssInfoMessage.Text = "Тест не сохранен: " & ex.Message
+        End Try
         tsEditor.Enabled = True
-        ' Copied whatever the dialog returned, so later Save clicks write to this path without
-        ' asking.
-        OpenFileDialog1.FileName = SaveFileDialog1.FileName
     End Sub
 
     ''' <summary>
@@ -452,8 +466,8 @@ Public Class EditorBT
     End Sub
 
     ''' <summary>
-    ''' Leaving the box with nothing typed puts the gray hint back. The Add button reads the box as
-    ''' it stands, hint included.
+    ''' Leaving the box with nothing typed puts the gray hint back. The Add button adds nothing
+    ''' while either box shows its hint.
     ''' </summary>
     Private Sub txtQuestEditor_LostFocus(sender As Object, e As EventArgs) Handles txtQuestEditor.LostFocus
         If txtQuestEditor.Text = "Текст вопроса (до 350 символов)" Or txtQuestEditor.TextLength = 0 Then
@@ -533,8 +547,8 @@ Public Class EditorBT
             txtTheme.Text = lines(0)
             txtAuthor.Text = lines(1)
             ' Converted from the string. Text that is not a number, or a value outside 0..10800,
-            ' throws here. The Catch then ends loading with topic and author already set but no
-            ' questions in the list.
+            ' throws here. The Catch then ends loading with topic and author already set, no
+            ' questions in the list and the error in the status bar.
             numTimeLimit.Value = lines(2)
             ' Each step appends a blank row and then fills it. A blank question text marks the end
             ' of the list, so that row is removed and loading stops. A question stored with empty
@@ -1241,7 +1255,8 @@ Public Class EditorBT
                 Return
             End If
         Catch ex As Exception
-
+            ' A file shorter than 205 lines ends loading here. Any other error replaces the message.
+            If Not TypeOf ex Is IndexOutOfRangeException Then ssInfoMessage.Text = "Тест не загружен: " & ex.Message
         End Try
 
 

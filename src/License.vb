@@ -1,14 +1,13 @@
 Public Class License
     Dim filename As String
     Private Sub License_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Relative path resolves against the current working directory, not necessarily the
-        ' program's folder.
-        filename = "license.txt"
+        ' The file lies in the program's folder, whatever the working directory.
+        filename = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "license.txt")
         Try
             Dim MyFileStream As New System.IO.StreamReader(filename)
             txtLicense.Text = MyFileStream.ReadToEnd()
             MyFileStream.Close()
-            Dim contents() As String = System.IO.File.ReadAllLines("license.txt")
+            Dim contents() As String = System.IO.File.ReadAllLines(filename)
         Catch errorVariable As System.IO.FileNotFoundException
             ' This handler must stay above the general Exception one, or a missing file loses the
             ' reinstall hint.

@@ -28,11 +28,11 @@ Public Class SelectTest
             ' Answers must be cleared before the testing window opens, or the previous run's
             ' values would show in it.
             EraseParam()
-            ' ShowDialog is modal, so the lines after it run only once the testing window has
-            ' closed.
-            Testing.ShowDialog()
+            ' The clock is reset and started before the testing window opens. ShowDialog is
+            ' modal, so the lines after it run only once the testing window has closed.
             Testing.TimeElap = Nothing
             Testing.TimerElapsed.Enabled = True
+            Testing.ShowDialog()
             ' Setting DialogResult ends this dialog's modal loop when it was opened with
             ' ShowDialog.
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -477,20 +477,18 @@ Public Class SelectTest
         ' SafeFileName is the file name without its folder, and it is used only for display.
         lblSelTest2.Text = OpenFileDialog1.SafeFileName
         Dim sOriginal As String = IO.File.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.UTF8)
-        ' This rewrites the chosen test file on disk, dropping trailing CR and LF characters so
-        ' blank lines at the end do not count as extra lines below. WriteAllText with no encoding
-        ' writes UTF-8 without a byte order mark. A read-only or locked file makes this throw, and
-        ' nothing here catches it.
-        IO.File.WriteAllText(Me.OpenFileDialog1.FileName, sOriginal.TrimEnd(ControlChars.Lf, ControlChars.Cr))
-        Dim colMessages As String() = IO.File.ReadAllLines(Me.OpenFileDialog1.FileName, System.Text.Encoding.UTF8)
-        ' SelTest is set only after the file has been rewritten and read, so a read failure leaves
-        ' the previous path in place.
+        ' The lines are counted in the text as read, with trailing CR and LF characters dropped so
+        ' blank lines at the end do not count as extra lines below. The file itself is left as it
+        ' is.
+        Dim colMessages As String() = sOriginal.TrimEnd(ControlChars.Lf, ControlChars.Cr).Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+        ' SelTest is set only after the file has been read, so a read failure leaves the previous
+        ' path in place.
         SelTest = OpenFileDialog1.FileName
         ' Four lines are excluded and every two remaining lines count as one question, so 24 lines
-        ' give (24 - 4) / 2 = 10. The division returns a Double and CInt rounds halves to even: 25
-        ' lines give 10.5, which becomes 10, while 27 give 11.5, which becomes 12. A file with
-        ' fewer than four lines gives a negative count.
-        CountQA = CInt((colMessages.Length - 4) / 2)
+        ' give (24 - 4) \ 2 = 10. Integer division drops a last question line that has no answer
+        ' line: 25 lines give 10, and 27 give 11. A file with fewer than four lines gives a
+        ' negative count.
+        CountQA = (colMessages.Length - 4) \ 2
         lblCountQuest.Text = CountQA.ToString
     End Sub
     Public cbWelcome As Boolean

@@ -14,7 +14,8 @@ Public Class Testing
     Dim sPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "")
 
     Private Sub Testing_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-
+        ' A test window closed before the end stops its clock, so no time-out grades it later.
+        TimerElapsed.Enabled = False
     End Sub
 
     ''' <summary>

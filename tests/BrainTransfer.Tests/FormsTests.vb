@@ -5,6 +5,7 @@ Public Class SelectTestTests
                 Dim dir As String = NewDataFolder()
                 Dim file As String = WriteBtb(dir, 3)
                 IO.File.AppendAllText(file, vbCrLf & vbCrLf)
+                Dim bytes() As Byte = IO.File.ReadAllBytes(file)
                 Dim s As SelectTest = Forms.SelectTest
                 s.Show()
 
@@ -18,6 +19,7 @@ Public Class SelectTestTests
                 PickFile(s.OpenFileDialog1, file)
                 s.btnSelectTest.PerformClick()
                 Assert.Equal({"test.btb", "3"}, {s.lblSelTest2.Text, s.lblCountQuest.Text})
+                Assert.Equal(bytes, IO.File.ReadAllBytes(file))
 
                 s.txtWhoIs.Text = ""
                 Dim user As String = Nothing
@@ -27,6 +29,7 @@ Public Class SelectTestTests
                                                          End Sub)
                 s.OK_Button.PerformClick()
                 Assert.Equal("неизвестный", user)
+                Assert.False(Forms.Testing.TimerElapsed.Enabled)
 
                 IO.File.WriteAllLines(Path.Combine(dir, "options.txt"), {"True", "Пётр", "False", "False", "0"})
                 s.Dispose()
@@ -47,7 +50,7 @@ Public Class EditorTests
                 e.txtAuthor.Text = "Автор"
                 e.numTimeLimit.Value = 60
                 For n As Integer = 1 To 5
-                    e.txtQuestEditor.Text = "Вопрос " & n
+                    e.txtQuestEditor.Text = "Вопрос" & vbNewLine & n
                     e.txtAnswerEditor.Text = "ответ " & n
                     e.btnAddItemEditor.PerformClick()
                 Next
@@ -57,7 +60,9 @@ Public Class EditorTests
                 PumpUntil(Function() e.ssQuestN.Text = "Вопросов: 3")
                 Assert.Equal("Вопросов: 3", e.ssQuestN.Text)
 
-                e.OpenFileDialog1.FileName = file
+                PickFile(e.SaveFileDialog1, Nothing)
+                e.toolSaveTest.PerformClick()
+                PickFile(e.SaveFileDialog1, file)
                 e.toolSaveTest.PerformClick()
                 Dim lines() As String = IO.File.ReadAllLines(file)
                 Assert.Equal(205, lines.Length)
@@ -73,6 +78,11 @@ Public Class EditorTests
                                                  Forms.Testing.btnForward.PerformClick()
                                              End Sub)
                 Assert.Equal("Правильных ответов 3 из 3", Forms.StartBT.lblPoints.Text)
+
+                Directory.Delete(Path.GetDirectoryName(file), True)
+                e.toolSaveTest.PerformClick()
+                Assert.StartsWith("Тест не сохранен", e.ssInfoMessage.Text)
+                Assert.True(e.tsEditor.Enabled)
             End Sub)
     End Sub
 End Class

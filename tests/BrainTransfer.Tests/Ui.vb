@@ -166,13 +166,15 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Picks file in the file dialog once it shows, as a user types its name and presses Open.
+    ''' Picks file in the file dialog once it shows, as a user types its name and presses Open or
+    ''' Save; with file Nothing, presses Cancel.
     ''' </summary>
     Sub PickFile(dialog As FileDialog, file As String)
         Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
         Dim button As Button = field("openSaveButton")
         WhenShown(Function() button.FindForm(), Sub(f)
                                                     CType(field("fileNameComboBox"), ComboBox).Text = file
+                                                    If file Is Nothing Then button = field("cancelButton")
                                                     button.PerformClick()
                                                 End Sub)
     End Sub
