@@ -140,10 +140,19 @@ Public Class CheckUpdate
     End Sub
 
     Private Sub wc_DownloadFileCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs) Handles wc.DownloadFileCompleted
+        ' A failed download starts nothing: the dialog shows the error and offers the button again.
+        If e.Error IsNot Nothing Then
+            Timer2.Enabled = False
+            ProgressBar1.Visible = False
+            cmdDownload.Visible = True
+            txtInfoUpdate.Text = String.Format("Ошибка загрузки обновления" & vbNewLine & "{0}", e.Error.Message)
+            Return
+        End If
         ProgressBar1.Value = 100
     End Sub
     Private Sub wc_DownloadProgressChanged(sender As Object, e As System.Net.DownloadProgressChangedEventArgs) Handles wc.DownloadProgressChanged
-        ProgressBar1.Value = e.ProgressPercentage
+        ' 100 is left to DownloadFileCompleted, as Timer2 starts the file once it sees 100.
+        If e.ProgressPercentage < 100 Then ProgressBar1.Value = e.ProgressPercentage
     End Sub
     Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
         If ProgressBar1.Value = 100 Then
@@ -154,6 +163,8 @@ Public Class CheckUpdate
                 Process.Start(sPath4 + "\BrainTransfer-upd.exe")
             Catch ex As Exception
                 txtInfoUpdate.Text = ("Вы отменили установку, либо произошла ошибка.")
+                ' The dialog stays open, so the message can be read.
+                Exit Sub
             End Try
             Me.Close()
             Application.Exit()

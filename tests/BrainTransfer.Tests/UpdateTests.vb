@@ -68,8 +68,15 @@ Public Class UpdateTests
                                 Assert.Contains("Исправлена проверка ответов", c.txtInfoUpdate.Text)
                                 Assert.True(c.cmdDownload.Visible)
 
+                                Directory.Delete(dir, True)
                                 c.cmdDownload.PerformClick()
-                                PumpUntil(Function() Not c.Visible)
+                                PumpUntil(Function() c.cmdDownload.Visible)
+                                Assert.StartsWith("Ошибка загрузки обновления", c.txtInfoUpdate.Text)
+                                Assert.True(c.Visible)
+
+                                Directory.CreateDirectory(dir)
+                                c.cmdDownload.PerformClick()
+                                PumpUntil(Function() Not c.ProgressBar1.Visible)
                                 Assert.Equal(installer, IO.File.ReadAllBytes(Path.Combine(dir, "BrainTransfer-upd.exe")))
                                 Assert.Equal("Вы отменили установку, либо произошла ошибка.", c.txtInfoUpdate.Text)
                             End Sub)
