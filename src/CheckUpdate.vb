@@ -2,13 +2,13 @@ Imports System.Net
 Imports System.IO
 
 Public Class CheckUpdate
-    Public sPath4 As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\BrainTransfer", "")
+    Public sPathBT As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\BrainTransfer", "")
 
     Private WithEvents wc As New WebClient
     Private Sub cmdDownload_Click(sender As Object, e As EventArgs) Handles cmdDownload.Click
         cmdDownload.Visible = False
         ProgressBar1.Visible = True
-        wc.DownloadFileAsync(New Uri("http://updates.example/updates/BrainTransfer-upd.exe"), sPath4 + "\BrainTransfer-upd.exe")
+        wc.DownloadFileAsync(New Uri("http://updates.example/updates/BrainTransfer-upd.exe"), sPathBT + "\BrainTransfer-upd.exe")
         Timer2.Enabled = True
         txtInfoUpdate.Text = "Сейчас программа пытается загрузить обновление и запустить его установку. Пожалуйста, подождите..."
     End Sub
@@ -32,8 +32,8 @@ Public Class CheckUpdate
         Dim obr_version As New StreamReader(response_version)
         Dim contents_version As String
         contents_version = obr_version.ReadToEnd
-        Dim poz2 = contents_version.IndexOf("Версия")
-        contents_version = contents_version.Substring(poz2 + 8)
+        Dim poz_version = contents_version.IndexOf("Версия")
+        contents_version = contents_version.Substring(poz_version + 8)
         contents_version = contents_version.Remove(5)
         contents_version = String.Format("{1}", DateTime.Now, contents_version)
         response_version.Close()
@@ -56,8 +56,8 @@ Public Class CheckUpdate
             Dim obr_info As New StreamReader(response_info)
             Dim contents_info As String
             contents_info = obr_info.ReadToEnd
-            Dim poz1 = contents_info.IndexOf("Информация")
-            contents_info = contents_info.Substring(poz1 + 12)
+            Dim poz_info = contents_info.IndexOf("Информация")
+            contents_info = contents_info.Substring(poz_info + 12)
             contents_info = String.Format("{1}", DateTime.Now, contents_info)
             response_info.Close()
             txtInfoUpdate.Text = contents_info
@@ -124,8 +124,8 @@ Public Class CheckUpdate
             Dim obr_date As New StreamReader(response_date)
             Dim contents_date As String
             contents_date = obr_date.ReadToEnd
-            Dim pozition = contents_date.IndexOf("Дата")
-            contents_date = contents_date.Substring(pozition + 6)
+            Dim poz_date = contents_date.IndexOf("Дата")
+            contents_date = contents_date.Substring(poz_date + 6)
             contents_date = contents_date.Remove(13)
             contents_date = String.Format("{1}", DateTime.Now, contents_date)
             response_date.Close()
@@ -160,7 +160,7 @@ Public Class CheckUpdate
             ProgressBar1.Value = 0
             ProgressBar1.Visible = False
             Try
-                Process.Start(sPath4 + "\BrainTransfer-upd.exe")
+                Process.Start(sPathBT + "\BrainTransfer-upd.exe")
             Catch ex As Exception
                 txtInfoUpdate.Text = ("Вы отменили установку, либо произошла ошибка.")
                 ' The dialog stays open, so the message can be read.

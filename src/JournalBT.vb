@@ -165,7 +165,7 @@ Public Class JournalBT
             lvJournal.Items(19).SubItems(4).Text = sText(137)
             lvJournal.Items(19).SubItems(5).Text = sText(138)
             lvJournal.Items(19).SubItems(6).Text = sText(139)
-            Testing.iStat1 = sText(140)
+            Testing.iStatRow = sText(140)
 
         Catch ex As Exception
         End Try
@@ -179,8 +179,8 @@ Public Class JournalBT
     End Sub
 
     ''' <summary>
-    ''' Clears the display, resets Testing.iStat1, and then overwrites stat.txt. The display and
-    ''' Testing.iStat1 are cleared before the write, so they are already empty even if the write
+    ''' Clears the display, resets Testing.iStatRow, and then overwrites stat.txt. The display and
+    ''' Testing.iStatRow are cleared before the write, so they are already empty even if the write
     ''' fails.
     ''' </summary>
     Private Sub btnErase_Click(sender As Object, e As EventArgs) Handles btnErase.Click
@@ -327,11 +327,11 @@ Public Class JournalBT
         lvJournal.Items(19).SubItems(4).Text = ""
         lvJournal.Items(19).SubItems(5).Text = ""
         lvJournal.Items(19).SubItems(6).Text = ""
-        Testing.iStat1 = -1
+        Testing.iStatRow = -1
 
         ' Dim sText(0) makes a one-element array. The file is therefore rewritten as a single
         ' empty line, not deleted. On the next load, row 0 column 0 gets that empty line, sText(1)
-        ' throws, and the load stops without touching Testing.iStat1.
+        ' throws, and the load stops without touching Testing.iStatRow.
         Dim sText(0) As String
 
         Try

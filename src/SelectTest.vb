@@ -480,7 +480,7 @@ Public Class SelectTest
         ' The lines are counted in the text as read, with trailing CR and LF characters dropped so
         ' blank lines at the end do not count as extra lines below. The file itself is left as it
         ' is.
-        Dim colMessages As String() = sOriginal.TrimEnd(ControlChars.Lf, ControlChars.Cr).Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+        Dim colLines As String() = sOriginal.TrimEnd(ControlChars.Lf, ControlChars.Cr).Split(New String() {vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
         ' SelTest is set only after the file has been read, so a read failure leaves the previous
         ' path in place.
         SelTest = OpenFileDialog1.FileName
@@ -488,7 +488,7 @@ Public Class SelectTest
         ' give (24 - 4) \ 2 = 10. Integer division drops a last question line that has no answer
         ' line: 25 lines give 10, and 27 give 11. A file with fewer than four lines gives a
         ' negative count.
-        CountQA = (colMessages.Length - 4) \ 2
+        CountQA = (colLines.Length - 4) \ 2
         lblCountQuest.Text = CountQA.ToString
     End Sub
     Public cbWelcome As Boolean

@@ -613,29 +613,29 @@ Public Class Testing
         ' (1) - Статистика: "Номер п/п" | "Кем был проведён тест" | "Тема теста" | "Дата проведения" | "Количество правильных ответов/Количество вопросов в тесте" | "Колиество ошибок" | "Итог: Провал/Неудовлетворительно/Удовлетворительно/Хорошо/Отлично"
 
         WinsStat = CountQBT - Errors
-        ' iStat1 is advanced before the write, so it points at the row being filled. After row 19
+        ' iStatRow is advanced before the write, so it points at the row being filled. After row 19
         ' it is set to -1, so the next result goes to row 0. The journal therefore keeps only the
         ' last 20 results, overwriting the oldest. CountStat keeps counting past 20 and gives each
         ' entry its running number.
         CountStat = CountStat + 1
-        iStat1 = iStat1 + 1
+        iStatRow = iStatRow + 1
 
         Try
-            JournalBT.lvJournal.Items(iStat1).SubItems(0).Text = CountStat.ToString
-            JournalBT.lvJournal.Items(iStat1).SubItems(1).Text = UserBTest.ToString
-            JournalBT.lvJournal.Items(iStat1).SubItems(2).Text = ThemeB.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(0).Text = CountStat.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(1).Text = UserBTest.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(2).Text = ThemeB.ToString
             ' The date uses the short date pattern of the current culture.
-            JournalBT.lvJournal.Items(iStat1).SubItems(3).Text = Now.ToShortDateString.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(3).Text = Now.ToShortDateString.ToString
             ' This gives, for example, "7 /10": correct answers, a space and a slash, then the
             ' total.
-            JournalBT.lvJournal.Items(iStat1).SubItems(4).Text = WinsStat.ToString + " /" + CountQBT.ToString
-            JournalBT.lvJournal.Items(iStat1).SubItems(5).Text = Errors.ToString
-            JournalBT.lvJournal.Items(iStat1).SubItems(6).Text = Itogo.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(4).Text = WinsStat.ToString + " /" + CountQBT.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(5).Text = Errors.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(6).Text = Itogo.ToString
 
             ' This check sits after the seven writes inside the Try. If any write throws, the
             ' index is not wrapped on that pass.
-            If iStat1 >= 19 Then
-                iStat1 = -1
+            If iStatRow >= 19 Then
+                iStatRow = -1
             End If
         Catch ex As Exception
 
@@ -786,9 +786,9 @@ Public Class Testing
         AllStat(137) = JournalBT.lvJournal.Items(19).SubItems(4).Text
         AllStat(138) = JournalBT.lvJournal.Items(19).SubItems(5).Text
         AllStat(139) = JournalBT.lvJournal.Items(19).SubItems(6).Text
-        ' iStat1 is stored after the wrap check, so it is either the last row written (0..18) or
+        ' iStatRow is stored after the wrap check, so it is either the last row written (0..18) or
         ' -1 after row 19. The next write lands one row further on.
-        AllStat(140) = CStr(iStat1) 'Номер записи
+        AllStat(140) = CStr(iStatRow) 'Номер записи
 
         ' WriteAllLines replaces the whole file each time. The BrainTransfer folder under
         ' ApplicationData must already exist for the write to succeed.
@@ -1255,9 +1255,9 @@ Public Class Testing
     Public CountStat As Integer
     Public WinsStat As Integer
     ''' <summary>
-    ''' iStat1 is the journal row index, kept between −1 and 19 by ViewResult.
+    ''' iStatRow is the journal row index, kept between −1 and 19 by ViewResult.
     ''' </summary>
-    Public iStat1 As SByte
+    Public iStatRow As SByte
     Public DontError As Boolean
     Public DontBack As Boolean
     ''' <summary>
