@@ -21,8 +21,7 @@ Public Class CheckUpdate
         Try
             response_version = request_version.OpenRead("http://updates.example/r/check-update-bt.html")
         Catch ex As Exception
-            Dim str1 As String = String.Format("Извините, но программа не может проверить наличие обновлений из-за технической неполадки со связью между вашим устройством и сервером обновлений. Пожалуйста, проверьте свое подключение к Интернету или попробуйте позже. Если доступ к Интернету есть, то ошибка на стороне сервера. При желании можете сообщить о проблеме по адресу support@updates.example, указав текст технической информации об ошибке." & vbNewLine & vbNewLine & "Техническая информация об ошибке:" & vbNewLine & "{0}", ex.Message)
-            txtInfoUpdate.Text = str1
+            txtInfoUpdate.Text = String.Format("Извините, но программа не может проверить наличие обновлений из-за технической неполадки со связью между вашим устройством и сервером обновлений. Пожалуйста, проверьте свое подключение к Интернету или попробуйте позже. Если доступ к Интернету есть, то ошибка на стороне сервера. При желании можете сообщить о проблеме по адресу support@updates.example, указав текст технической информации об ошибке." & vbNewLine & vbNewLine & "Техническая информация об ошибке:" & vbNewLine & "{0}", ex.Message)
             txtInfoUpdate.SelectionStart = 0
             lblCurVersion.Text = "неизвестно"
             lblInfoUpdate.Text = "Технические проблемы. Попробуйте позже. "
@@ -35,7 +34,6 @@ Public Class CheckUpdate
         Dim poz_version = contents_version.IndexOf("Версия")
         contents_version = contents_version.Substring(poz_version + 8)
         contents_version = contents_version.Remove(5)
-        contents_version = String.Format("{1}", DateTime.Now, contents_version)
         response_version.Close()
         lblCurVersion.Text = contents_version
 
@@ -48,8 +46,7 @@ Public Class CheckUpdate
             Try
                 response_info = request_info.OpenRead("http://updates.example/r/check-update-bt.html")
             Catch ex As Exception
-                Dim str2 As String = String.Format("Извините, но программа не может проверить наличие обновлений из-за технической неполадки со связью между вашим устройством и сервером обновлений. Пожалуйста, проверьте свое подключение к Интернету или попробуйте позже. Если доступ к Интернету есть, то ошибка на стороне сервера. При желании можете сообщить о проблеме по адресу support@updates.example, указав текст технической информации об ошибке." & vbNewLine & "{0}", ex.Message)
-                txtInfoUpdate.Text = str2
+                txtInfoUpdate.Text = String.Format("Извините, но программа не может проверить наличие обновлений из-за технической неполадки со связью между вашим устройством и сервером обновлений. Пожалуйста, проверьте свое подключение к Интернету или попробуйте позже. Если доступ к Интернету есть, то ошибка на стороне сервера. При желании можете сообщить о проблеме по адресу support@updates.example, указав текст технической информации об ошибке." & vbNewLine & "{0}", ex.Message)
                 txtInfoUpdate.SelectionStart = 0
                 Exit Sub
             End Try
@@ -58,7 +55,6 @@ Public Class CheckUpdate
             contents_info = obr_info.ReadToEnd
             Dim poz_info = contents_info.IndexOf("Информация")
             contents_info = contents_info.Substring(poz_info + 12)
-            contents_info = String.Format("{1}", DateTime.Now, contents_info)
             response_info.Close()
             txtInfoUpdate.Text = contents_info
             txtInfoUpdate.SelectionStart = 0 'возврат в начало
@@ -117,8 +113,7 @@ Public Class CheckUpdate
             Try
                 response_date = request_date.OpenRead("http://updates.example/r/check-update-bt.html")
             Catch ex As Exception
-                Dim str3 As String = String.Format("Ошибка подключения" & vbNewLine & "{0}", ex.Message)
-                lblDate.Text = str3
+                lblDate.Text = String.Format("Ошибка подключения" & vbNewLine & "{0}", ex.Message)
                 Exit Sub
             End Try
             Dim obr_date As New StreamReader(response_date)
@@ -127,7 +122,6 @@ Public Class CheckUpdate
             Dim poz_date = contents_date.IndexOf("Дата")
             contents_date = contents_date.Substring(poz_date + 6)
             contents_date = contents_date.Remove(13)
-            contents_date = String.Format("{1}", DateTime.Now, contents_date)
             response_date.Close()
             lblDate.Text = contents_date
 

@@ -7,7 +7,6 @@ Public Class License
             Dim MyFileStream As New System.IO.StreamReader(filename)
             txtLicense.Text = MyFileStream.ReadToEnd()
             MyFileStream.Close()
-            Dim contents() As String = System.IO.File.ReadAllLines(filename)
         Catch errorVariable As System.IO.FileNotFoundException
             ' This handler must stay above the general Exception one, or a missing file loses the
             ' reinstall hint.

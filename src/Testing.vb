@@ -78,9 +78,7 @@ Public Class Testing
         ' of text left from a previous load.
         EraseTxt()
         Try
-            Dim tmpPath As String = PathTest
-
-            Dim s() As String = IO.File.ReadAllLines(tmpPath, System.Text.Encoding.UTF8)
+            Dim s() As String = IO.File.ReadAllLines(PathTest, System.Text.Encoding.UTF8)
             ThemeB = s(0)
             AuthorTest = s(1)
             TimeL = CInt(s(2))
@@ -361,8 +359,7 @@ Public Class Testing
         TimeRem = TimeL + 1
 
         Try
-            Dim tmpPath As String = sPath + "/BrainTransfer/options.txt"
-            Dim s() As String = IO.File.ReadAllLines(tmpPath, System.Text.Encoding.UTF8)
+            Dim s() As String = IO.File.ReadAllLines(sPath + "/BrainTransfer/options.txt", System.Text.Encoding.UTF8)
             DontError = CBool(s(2))
             DontBack = CBool(s(3))
             FontSQ = CSByte(s(4))
@@ -572,8 +569,8 @@ Public Class Testing
 
         ' "неизвестный" matches the default text of lblUsername in the designer. A user with that
         ' name gets the greeting without a name.
-        If UserBTest.ToString <> "неизвестный" Then
-            StartBT.lblWelcome.Text = (UserBTest.ToString + ", Ваше тестирование завершено")
+        If UserBTest <> "неизвестный" Then
+            StartBT.lblWelcome.Text = (UserBTest + ", Ваше тестирование завершено")
         Else
             StartBT.lblWelcome.Text = ("Ваше тестирование завершено")
         End If
@@ -587,23 +584,23 @@ Public Class Testing
         TotalK = Errors / CountQBT
 
         If TotalK > 0.8 And TotalK <= 1 Then
-            StartBT.lblInfo.Text = ("Тест полностью провален. Вы совсем не знаете тему " + ThemeB.ToString)
+            StartBT.lblInfo.Text = ("Тест полностью провален. Вы совсем не знаете тему " + ThemeB)
             Itogo = "Провал"
         End If
         If TotalK > 0.6 And TotalK <= 0.8 Then
-            StartBT.lblInfo.Text = ("Неудовлетворительный результат. Тема " + ThemeB.ToString + " вам почти не знакома. Рекомендуется улучшить свои познания в данном направлении.")
+            StartBT.lblInfo.Text = ("Неудовлетворительный результат. Тема " + ThemeB + " вам почти не знакома. Рекомендуется улучшить свои познания в данном направлении.")
             Itogo = "Неудовлетворительно"
         End If
         If TotalK > 0.4 And TotalK <= 0.6 Then
-            StartBT.lblInfo.Text = ("Тест сдан на УДОВЛЕТВОРИТЕЛЬНО. Вы весьма посредственно знакомы с темой " + ThemeB.ToString)
+            StartBT.lblInfo.Text = ("Тест сдан на УДОВЛЕТВОРИТЕЛЬНО. Вы весьма посредственно знакомы с темой " + ThemeB)
             Itogo = "Удовлетворительно"
         End If
         If TotalK > 0.2 And TotalK <= 0.4 Then
-            StartBT.lblInfo.Text = ("Тест сдан на ХОРОШО. Вы знаете тему " + ThemeB.ToString + " на достаточно хорошем уровне.")
+            StartBT.lblInfo.Text = ("Тест сдан на ХОРОШО. Вы знаете тему " + ThemeB + " на достаточно хорошем уровне.")
             Itogo = "Хорошо"
         End If
         If TotalK >= 0 And TotalK <= 0.2 Then
-            StartBT.lblInfo.Text = ("Тест сдан на ОТЛИЧНО. Вы прекрасно разбираетесь в теме " + ThemeB.ToString)
+            StartBT.lblInfo.Text = ("Тест сдан на ОТЛИЧНО. Вы прекрасно разбираетесь в теме " + ThemeB)
             Itogo = "Отлично"
         End If
 
@@ -622,10 +619,10 @@ Public Class Testing
 
         Try
             JournalBT.lvJournal.Items(iStatRow).SubItems(0).Text = CountStat.ToString
-            JournalBT.lvJournal.Items(iStatRow).SubItems(1).Text = UserBTest.ToString
-            JournalBT.lvJournal.Items(iStatRow).SubItems(2).Text = ThemeB.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(1).Text = UserBTest
+            JournalBT.lvJournal.Items(iStatRow).SubItems(2).Text = ThemeB
             ' The date uses the short date pattern of the current culture.
-            JournalBT.lvJournal.Items(iStatRow).SubItems(3).Text = Now.ToShortDateString.ToString
+            JournalBT.lvJournal.Items(iStatRow).SubItems(3).Text = Now.ToShortDateString
             ' This gives, for example, "7 /10": correct answers, a space and a slash, then the
             ' total.
             JournalBT.lvJournal.Items(iStatRow).SubItems(4).Text = WinsStat.ToString + " /" + CountQBT.ToString
